@@ -242,7 +242,7 @@ Namespace Infragistics.Win.UltraWinLiveTileView
             DoubleBuffered = True
             ResizeRedraw = True
             AddHandler ApplicationBar.ButtonsLeft.CollectionChanged, Sub() Invalidate()
-            AddHandler headerEditor.Leave, Sub() EndHeaderEdit()
+            AddHandler headerEditor.KeyDown, Sub(sender, e) If e.KeyCode = Keys.Enter Then EndHeaderEdit()
             Controls.Add(headerEditor)
         End Sub
 
@@ -255,6 +255,7 @@ Namespace Infragistics.Win.UltraWinLiveTileView
         ''' <summary>
         ''' TileViewEditPreviousGroupProperty moves header editing to the group before the one being
         ''' edited, or to the last group when none is; a handler of GroupEnteringEditMode may cancel it.
+        ''' The edit ends on Enter or a click in the view.
         ''' </summary>
         Public Sub PerformAction(action As UltraLiveTileViewAction)
             Dim index = If(editedGroup Is Nothing, Groups.Count, Groups.IndexOf(editedGroup)) - 1
@@ -326,6 +327,7 @@ Namespace Infragistics.Win.UltraWinLiveTileView
 
         Protected Overrides Sub OnMouseClick(e As MouseEventArgs)
             MyBase.OnMouseClick(e)
+            EndHeaderEdit()
             Dim button = ApplicationBar.ButtonsLeft.FirstOrDefault(Function(b) ButtonBounds(b).Contains(e.Location))
             If button IsNot Nothing Then
                 RaiseEvent ApplicationBarButtonClick(Me, New ApplicationBarButtonClickEventArgs(button))
