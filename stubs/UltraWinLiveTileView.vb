@@ -294,13 +294,9 @@ Namespace Infragistics.Win.UltraWinLiveTileView
         End Function
 
         Friend Sub DrawText(g As Graphics, text As String, font As Font, color As Color, bounds As Rectangle)
-            If TextRenderingMode = TextRenderingMode.GDIPlus Then
-                Using brush As New SolidBrush(color)
-                    g.DrawString(text, font, brush, bounds)
-                End Using
-            Else
-                TextRenderer.DrawText(g, text, font, bounds, color, TextFormatFlags.WordBreak)
-            End If
+            Using brush As New SolidBrush(color)
+                g.DrawString(text, font, brush, bounds)
+            End Using
         End Sub
 
         Protected Overrides Sub OnPaint(e As PaintEventArgs)

@@ -34,9 +34,8 @@ Namespace Infragistics.Win
         Public Property Name As String
     End Class
 
-    ''' <summary>GDI draws text with TextRenderer, GDIPlus with Graphics.DrawString.</summary>
+    ''' <summary>GDIPlus, the only mode here, draws text with Graphics.DrawString.</summary>
     Public Enum TextRenderingMode
-        GDI
         GDIPlus
     End Enum
 End Namespace
