@@ -123,9 +123,9 @@ Public Class TileControl
             tileGroup.TextAreaAppearance.Editing.BackColor = Color.Transparent
             tileGroup.TextAreaAppearance.Editing.BackColor2 = Color.Transparent
         End If
-        ' A group that already holds two or more tiles is left unchanged, so each group shows at
-        ' most two tiles and repeated calls add nothing.
-        If (tileGroup.Tiles.Count > 1) Then
+        ' A group that already holds three or more tiles is left unchanged, so each group shows at
+        ' most three tiles and repeated calls add nothing.
+        If (tileGroup.Tiles.Count > 2) Then
             Return
         End If
         Dim tile As TileBase = CreateMediumTile(tileName, imageBitmap)

@@ -65,10 +65,10 @@ Public Class JobTests
     Public Sub PopulateAddsTheGroupsTilesOnceAndAnAddButtonEachTime()
         Populate()
         Assert.Equal("IPD", view.Groups(TileControl.AisleGroupName).Text)
-        Assert.Equal({"Test 1 Group Name", "Test 2 Group Name"}, TileTexts(TileControl.AisleGroupName))
+        Assert.Equal({"Test 1 Group Name", "Test 2 Group Name", "Test 3 Group Name"}, TileTexts(TileControl.AisleGroupName))
         Assert.Equal(Color.FromArgb(0, 69, 15), view.Groups(0).Tiles(0).Appearance.Normal.BackColor)
         Populate()
-        Assert.Equal(2, view.Groups(TileControl.AisleGroupName).Tiles.Count)
+        Assert.Equal(3, view.Groups(TileControl.AisleGroupName).Tiles.Count)
         Assert.Equal({"Add", "Add"}, view.ApplicationBar.ButtonsLeft.Select(Function(b) b.Text))
     End Sub
 
