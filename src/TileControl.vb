@@ -1,8 +1,8 @@
 Imports Infragistics.Win.UltraWinLiveTileView
 
 Public Class TileControl
-    Public Const AisleGroupName As String = "Groups"
-    Public Const ShelfGroupName As String = "Categories"
+    Public Const GroupsGroupName As String = "Groups"
+    Public Const CategoriesGroupName As String = "Categories"
     Public Const DocumentsGroupName As String = "Documents"
 
 
@@ -33,9 +33,9 @@ Public Class TileControl
         Dim linksToOtherGroup = "IPD"
 
         'We're using AddTile to create the first TileGroup with 3 tiles
-        AddTile(data1.Text, 1, TileSize.Medium, AisleGroupName, My.Resources.add, data1, linksToOtherGroup)
-        AddTile(data2.Text, 2, TileSize.Medium, AisleGroupName, My.Resources.add, data2, linksToOtherGroup)
-        AddTile(data3.Text, 3, TileSize.Medium, AisleGroupName, My.Resources.add, data3, linksToOtherGroup)
+        AddTile(data1.Text, 1, TileSize.Medium, GroupsGroupName, My.Resources.add, data1, linksToOtherGroup)
+        AddTile(data2.Text, 2, TileSize.Medium, GroupsGroupName, My.Resources.add, data2, linksToOtherGroup)
+        AddTile(data3.Text, 3, TileSize.Medium, GroupsGroupName, My.Resources.add, data3, linksToOtherGroup)
     End Sub
     Private Sub LoadApplicationBarButtons()
         'Add a button onto ApplicationBar
@@ -49,12 +49,12 @@ Public Class TileControl
         ' Both deeper groups are removed so the third level from an earlier pick disappears and
         ' the new Categories header takes the clicked tile's text.
         ClearGroup(DocumentsGroupName)
-        ClearGroup(ShelfGroupName)
+        ClearGroup(CategoriesGroupName)
         Dim data1 As New TileData() With {.Text = "IPD"}
         Dim data2 As New TileData() With {.Text = "What now?"}
         'We're using AddTile to create a new TileGroup with 2 tiles when the user clicks on a tile of the first group
-        AddTile(data1.Text, 4, TileSize.Medium, ShelfGroupName, My.Resources.add, data1, data.Text)
-        AddTile(data2.Text, 5, TileSize.Medium, ShelfGroupName, My.Resources.add, data2, data.Text)
+        AddTile(data1.Text, 4, TileSize.Medium, CategoriesGroupName, My.Resources.add, data1, data.Text)
+        AddTile(data2.Text, 5, TileSize.Medium, CategoriesGroupName, My.Resources.add, data2, data.Text)
     End Sub
 
     Private Sub AddGroup3(data As TileData)
@@ -79,11 +79,11 @@ Public Class TileControl
     Private Sub UltraLiveTileView1_TileClick(sender As Object, e As Infragistics.Win.UltraWinLiveTileView.TileClickEventArgs) Handles UltraLiveTileView1.TileClick
         Dim groupKey = e.Tile.Group.Key
         Select Case groupKey
-            Case AisleGroupName
+            Case GroupsGroupName
                 ' Tiles in Groups and Categories carry a TileData in Tag; Documents tiles carry
                 ' Nothing and never reach this Select.
                 AddGroup2(e.Tile.Tag)
-            Case ShelfGroupName
+            Case CategoriesGroupName
                 AddGroup3(e.Tile.Tag)
         End Select
     End Sub
@@ -193,10 +193,10 @@ Public Class TileControl
         Select Case groupName
             ' Each level is lighter than the one before; one group's second colour is the next
             ' group's first. A name not listed leaves both colours empty.
-            Case AisleGroupName
+            Case GroupsGroupName
                 colour1 = Color.FromArgb(0, 69, 15)
                 colour2 = Color.FromArgb(42, 115, 61)
-            Case ShelfGroupName
+            Case CategoriesGroupName
                 colour1 = Color.FromArgb(42, 115, 61)
                 colour2 = Color.FromArgb(87, 158, 105)
             Case DocumentsGroupName

@@ -64,11 +64,11 @@ Public Class JobTests
     <Fact>
     Public Sub PopulateAddsTheGroupsTilesOnceAndAnAddButtonEachTime()
         Populate()
-        Assert.Equal("IPD", view.Groups(TileControl.AisleGroupName).Text)
-        Assert.Equal({"Test 1 Group Name", "Test 2 Group Name", "Test 3 Group Name"}, TileTexts(TileControl.AisleGroupName))
+        Assert.Equal("IPD", view.Groups(TileControl.GroupsGroupName).Text)
+        Assert.Equal({"Test 1 Group Name", "Test 2 Group Name", "Test 3 Group Name"}, TileTexts(TileControl.GroupsGroupName))
         Assert.Equal(Color.FromArgb(0, 69, 15), view.Groups(0).Tiles(0).Appearance.Normal.BackColor)
         Populate()
-        Assert.Equal(3, view.Groups(TileControl.AisleGroupName).Tiles.Count)
+        Assert.Equal(3, view.Groups(TileControl.GroupsGroupName).Tiles.Count)
         Assert.Equal({"Add", "Add"}, view.ApplicationBar.ButtonsLeft.Select(Function(b) b.Text))
     End Sub
 
@@ -76,11 +76,11 @@ Public Class JobTests
     Public Sub GroupsTileOpensCategoriesUnderItsTextAndClearsDocuments()
         Populate()
         ClickTile(0, 0)
-        Assert.Equal("Test 1 Group Name", view.Groups(TileControl.ShelfGroupName).Text)
-        Assert.Equal({"IPD", "What now?"}, TileTexts(TileControl.ShelfGroupName))
+        Assert.Equal("Test 1 Group Name", view.Groups(TileControl.CategoriesGroupName).Text)
+        Assert.Equal({"IPD", "What now?"}, TileTexts(TileControl.CategoriesGroupName))
         ClickTile(1, 0)
         ClickTile(0, 1)
-        Assert.Equal("Test 2 Group Name", view.Groups(TileControl.ShelfGroupName).Text)
+        Assert.Equal("Test 2 Group Name", view.Groups(TileControl.CategoriesGroupName).Text)
         Assert.False(view.Groups.ContainsKey(TileControl.DocumentsGroupName))
         Assert.Equal(2, view.Groups.Count)
     End Sub
@@ -116,7 +116,7 @@ Public Class JobTests
         Click(view, 50, view.Height - 32)
         closer.Dispose()
         Assert.Equal("Test", shown)
-        Assert.Equal(TileControl.AisleGroupName, asked.Group.Key)
+        Assert.Equal(TileControl.GroupsGroupName, asked.Group.Key)
         Assert.True(asked.Cancel)
         Assert.DoesNotContain(view.Controls.OfType(Of TextBox)(), Function(box) box.Visible)
     End Sub
