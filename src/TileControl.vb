@@ -77,8 +77,7 @@ Public Class TileControl
 
 
     Private Sub UltraLiveTileView1_TileClick(sender As Object, e As Infragistics.Win.UltraWinLiveTileView.TileClickEventArgs) Handles UltraLiveTileView1.TileClick
-        Dim groupKey = e.Tile.Group.Key
-        Select Case groupKey
+        Select Case e.Tile.Group.Key
             Case GroupsGroupName
                 ' Tiles in Groups and Categories carry a TileData in Tag; Documents tiles carry
                 ' Nothing and never reach this Select.
@@ -166,8 +165,7 @@ Public Class TileControl
             Dim imageElement As New LiveTileContentImageElement()
 
             ' Each tile gets its own copy, independent of the image the caller passed in.
-            Dim img = New System.Drawing.Bitmap(imageBitmap)
-            imageElement.Image.AllResolutions.Image = img
+            imageElement.Image.AllResolutions.Image = New System.Drawing.Bitmap(imageBitmap)
 
             imageElement.Image.AllResolutions.Scaling = ImageScaling.ShrinkToFill
 
