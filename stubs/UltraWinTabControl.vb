@@ -66,8 +66,9 @@ Namespace Infragistics.Win.UltraWinTabControl
 
         Protected Overrides Sub OnMouseClick(e As MouseEventArgs)
             MyBase.OnMouseClick(e)
-            If e.X >= StripWidth OrElse e.Y < TabTop OrElse (e.Y - TabTop) \ TabHeight >= Tabs.Count Then Return
-            selectedTab = Tabs((e.Y - TabTop) \ TabHeight)
+            Dim index = (e.Y - TabTop) \ TabHeight
+            If e.X >= StripWidth OrElse e.Y < TabTop OrElse index >= Tabs.Count Then Return
+            selectedTab = Tabs(index)
             PerformLayout()
             Invalidate()
         End Sub
